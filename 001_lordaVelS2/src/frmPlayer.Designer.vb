@@ -380,6 +380,7 @@ Partial Class frmPlayer
         Me.tvDir.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.tvDir.Location = New System.Drawing.Point(12, 34)
         Me.tvDir.Name = "tvDir"
+        Me.tvDir.PathSeparator = IO.Path.DirectorySeparatorChar
         Me.tvDir.Size = New System.Drawing.Size(248, 243)
         Me.tvDir.TabIndex = 1
         Me.ToolTip1.SetToolTip(Me.tvDir, "Arbol de carpetas y subcarpetas.")

@@ -297,7 +297,7 @@ Public Class frmPlayer
                             ' If the tags cannot be read, the file name without its folder and
                             ' last four characters is shown instead, so "C:\Music\song.mp3"
                             ' becomes "song".
-                            i = strArchivo.LastIndexOf("\")
+                            i = strArchivo.LastIndexOf(IO.Path.DirectorySeparatorChar)
                             strArchivo_sin = strArchivo.Substring(i + 1)
                             j = strArchivo_sin.Length
                             strArchivo_sin = strArchivo_sin.Remove(j - 4, 4)

@@ -332,6 +332,7 @@ Partial Class FrmPlayer
         Me.TvDir.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TvDir.Location = New System.Drawing.Point(24, 55)
         Me.TvDir.Name = "TvDir"
+        Me.TvDir.PathSeparator = IO.Path.DirectorySeparatorChar
         Me.TvDir.Size = New System.Drawing.Size(633, 477)
         Me.TvDir.TabIndex = 1
         Me.ToolTip1.SetToolTip(Me.TvDir, "Arbol de carpetas y subcarpetas.")

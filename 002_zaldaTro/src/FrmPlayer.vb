@@ -245,14 +245,14 @@ Public Class FrmPlayer
                             lbTitulo.Text = strTitulo
                             ' Cuts the file name off the source URL, keeping the folder:
                             ' "D:\m\song.mp3" becomes "D:\m".
-                            h = OcxPlayer.currentMedia.sourceURL.LastIndexOf("\")
+                            h = OcxPlayer.currentMedia.sourceURL.LastIndexOf(IO.Path.DirectorySeparatorChar)
                             k = OcxPlayer.currentMedia.sourceURL.Length
                             strArchivo_sin1 = OcxPlayer.currentMedia.sourceURL.Remove(h, k - h)
                             Me.Text = acerca & strTitulo & " - " & strAutor & " - " & strArchivo_sin1
                         Catch ex1 As Exception
                             ' Fallback when the tags cannot be read: the file name without its
                             ' last 4 characters, so "D:\m\song.mp3" shows "song".
-                            i = strArchivo1.LastIndexOf("\")
+                            i = strArchivo1.LastIndexOf(IO.Path.DirectorySeparatorChar)
                             strArchivo_sin2 = strArchivo1.Substring(i + 1)
                             j = strArchivo_sin2.Length
                             strArchivo_sin2 = strArchivo_sin2.Remove(j - 4, 4)
@@ -336,7 +336,7 @@ Public Class FrmPlayer
             OcxPlayer.URL = ""
             ' strPath holds the file path only for this call and is set back to the folder, so the
             ' saved setting stays a folder.
-            strPath = strPath & "\" & CbMp3.SelectedItem
+            strPath = strPath & IO.Path.DirectorySeparatorChar & CbMp3.SelectedItem
             OcxPlayer.URL = strPath
             ' After this song, Transitioning picks a random one from listaMp3.
             blShuffle = True
