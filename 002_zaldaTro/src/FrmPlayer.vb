@@ -65,7 +65,7 @@ Public Class FrmPlayer
             For Each itemInfo As IO.DirectoryInfo In subDirs
                 If ((itemInfo.Attributes And IO.FileAttributes.Hidden) <> IO.FileAttributes.Hidden) And
                     ((itemInfo.Attributes And IO.FileAttributes.System) <> IO.FileAttributes.System) And
-                    (Not itemInfo.FullName.StartsWith(".")) Then
+                    (Not itemInfo.Name.StartsWith(".")) Then
                     ' Root nodes hold the full path and children hold only their name, so
                     ' TreeNode.FullPath joins them into a real path such as "C:\Music\Rock".
                     nodo = New TreeNode(itemInfo.FullName)
