@@ -18,9 +18,9 @@ Public Class FrmPlayerTests
         Return form
     End Function
 
-    ''' <summary>What a person sees while a song of the test's own plays from carpeta.</summary>
-    Private Function Suena(ByVal carpeta As String) As Boolean
-        Return Regex.IsMatch(form.Text, "^[0-4]\.- Canción \d - " & Regex.Escape(carpeta) & "$") AndAlso
+    ''' <summary>What a person sees while a song of the test's own plays from musica.</summary>
+    Private Function Suena() As Boolean
+        Return Regex.IsMatch(form.Text, "^[0-4]\.- Canción \d - " & Regex.Escape(musica) & "$") AndAlso
             form.btStop.Enabled AndAlso form.btSaltar.Enabled AndAlso Not form.btPlay.Enabled AndAlso form.lbTotal.Text = "00:02"
     End Function
 
@@ -47,7 +47,7 @@ Public Class FrmPlayerTests
         Abrir(musica)
         Assert.Equal(" 5", form.lbIndex.Text)
         Assert.Equal("Nº de canciones:", form.lbIndex0.Text)
-        Assert.True(Esperar(Function() Suena(musica)), form.Text)
+        Assert.True(Esperar(Function() Suena()), form.Text)
     End Sub
 
     <Fact>
@@ -68,7 +68,7 @@ Public Class FrmPlayerTests
         Elegir(form.cbDrive, form.tvDir, musica)
         Assert.Equal({".oculta", "sub"}, form.tvDir.SelectedNode.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(s) s))
         Assert.Equal(" 5", form.lbIndex.Text)
-        Assert.True(Esperar(Function() Suena(musica)), form.Text)
+        Assert.True(Esperar(Function() Suena()), form.Text)
     End Sub
 
     <Fact>
@@ -85,13 +85,13 @@ Public Class FrmPlayerTests
     <Fact>
     Public Sub L5_NowPlayingShowsTheTagsLengthAndElapsedTime()
         Abrir(musica)
-        Dim cancion As Match = Regex.Match(form.Text, "^(\d)\.- Canción (\d) - ")
+        Dim cancion As Match = Regex.Match(form.Text, "^\d\.- Canción (\d) - ")
         Assert.True(cancion.Success, form.Text)
-        Dim n As String = cancion.Groups(2).Value
+        Dim n As String = cancion.Groups(1).Value
         Assert.Equal({"Título:", "Canción " & n, "Intérprete:", "Intérprete " & n, "Album:", "Album " & n, "00:02"},
                      {form.lbTituloa.Text, form.lbTitulo.Text, form.lbAutora.Text, form.lbAutor.Text, form.lbAlbuma.Text, form.lbAlbum.Text, form.lbTotal.Text})
         Assert.True(Esperar(Function() form.lbTime.Text = "00:01", 1900), form.lbTime.Text)
-        Assert.True(Suena(musica))
+        Assert.True(Suena())
     End Sub
 
     <Fact>
@@ -116,7 +116,7 @@ Public Class FrmPlayerTests
             Dim antes As Object = form.ocxPlayer.currentMedia
             form.btSaltar.PerformClick()
             Assert.NotSame(antes, form.ocxPlayer.currentMedia)
-            Assert.True(Suena(musica), form.Text)
+            Assert.True(Suena(), form.Text)
         Next
         Assert.Empty(Mensajes)
     End Sub
@@ -141,8 +141,8 @@ Public Class FrmPlayerTests
         Assert.True(parado())
         Dim cancion As Object = form.ocxPlayer.currentMedia
         form.btPlay.PerformClick()
-        Assert.True(Suena(musica), form.Text)
-        Assert.True(Esperar(Function() form.ocxPlayer.currentMedia IsNot cancion AndAlso Suena(musica)), form.Text)
+        Assert.True(Suena(), form.Text)
+        Assert.True(Esperar(Function() form.ocxPlayer.currentMedia IsNot cancion AndAlso Suena()), form.Text)
     End Sub
 
     <Fact>
@@ -150,7 +150,7 @@ Public Class FrmPlayerTests
         Abrir(musica)
         Dim cancion As Object = form.ocxPlayer.currentMedia
         Assert.True(Esperar(Function() form.ocxPlayer.currentMedia IsNot cancion))
-        Assert.True(Suena(musica), form.Text)
+        Assert.True(Suena(), form.Text)
     End Sub
 
     <Fact>
