@@ -89,6 +89,7 @@ Public Class frmPlayer
 
             If e.Node.IsExpanded = False Then
 
+                e.Node.Nodes.Clear()
                 Dim di As New System.IO.DirectoryInfo(e.Node.FullPath)
                 Dim aryDi As System.IO.DirectoryInfo() = di.GetDirectories
                 Dim subdi As System.IO.DirectoryInfo

@@ -60,12 +60,16 @@ Public Class FrmPlayerTests
 
     ''' <summary>
     ''' Of musica's files only a.mp3 and B.MP3 count at the top (not c.Mp3, .d.mp3 or notas.txt);
-    ''' below it e.mp3, .f.mp3 and g.mp3 do.
+    ''' below it e.mp3, .f.mp3 and g.mp3 do. musica is selected again, still collapsed, after
+    ''' another folder.
     ''' </summary>
     <Fact>
     Public Sub L4_FolderAddsItsSubfoldersAndPlaysEveryMp3UnderIt()
         Abrir("")
         Elegir(form.cbDrive, form.tvDir, musica)
+        Dim carpeta As TreeNode = form.tvDir.SelectedNode
+        form.tvDir.SelectedNode = carpeta.Parent.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "vacio")
+        form.tvDir.SelectedNode = carpeta
         Assert.Equal({".oculta", "sub"}, form.tvDir.SelectedNode.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).OrderBy(Function(s) s))
         Assert.Equal(" 5", form.lbIndex.Text)
         Assert.True(Esperar(Function() Suena()), form.Text)

@@ -84,6 +84,7 @@ Public Class FrmPlayer
         Try
             ' Subfolders and files are read only when the node is collapsed.
             If Not e.Node.IsExpanded Then
+                e.Node.Nodes.Clear()
                 Dim dirInfo As New IO.DirectoryInfo(e.Node.FullPath)
                 For Each objDirInfo As IO.DirectoryInfo In dirInfo.GetDirectories
                     If ((objDirInfo.Attributes And IO.FileAttributes.Hidden) <> IO.FileAttributes.Hidden) And
@@ -337,6 +338,7 @@ Public Class FrmPlayer
             ' strPath holds the file path only for this call and is set back to the folder, so the
             ' saved setting stays a folder.
             strPath = strPath & IO.Path.DirectorySeparatorChar & CbMp3.SelectedItem
+            strArchivo1 = strPath
             OcxPlayer.URL = strPath
             ' After this song, Transitioning picks a random one from listaMp3.
             blShuffle = True

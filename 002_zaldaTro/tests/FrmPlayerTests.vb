@@ -60,12 +60,16 @@ Public Class FrmPlayerTests
 
     ''' <summary>
     ''' The song list holds musica's own .mp3 and .MP3 files; the count takes every MP3 under it but
-    ''' .d.mp3, which is dot-named at the top.
+    ''' .d.mp3, which is dot-named at the top. musica is selected again, still collapsed, after
+    ''' another folder.
     ''' </summary>
     <Fact>
     Public Sub Z4_FolderAddsItsVisibleSubfoldersListsItsSongsAndPlays()
         Abrir("")
         Elegir(form.CbDrive, form.TvDir, musica)
+        Dim carpeta As TreeNode = form.TvDir.SelectedNode
+        form.TvDir.SelectedNode = carpeta.Parent.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "vacio")
+        form.TvDir.SelectedNode = carpeta
         Assert.Equal({"sub"}, form.TvDir.SelectedNode.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
         Assert.Equal({".d.mp3", "a.mp3", "B.MP3"}, form.CbMp3.Items.Cast(Of String).OrderBy(Function(s) s.ToLower()))
         Assert.Equal(" 5", form.lbIndex.Text)
@@ -103,11 +107,20 @@ Public Class FrmPlayerTests
         Assert.True(Esperar(Function() form.lbTime.Text = "00:01", 1900), form.lbTime.Text)
     End Sub
 
+    ''' <summary>
+    ''' roto holds the readable bien.mp3, which random play picks, and the unreadable .roto.mp3,
+    ''' which, dot-named, only the song list offers.
+    ''' </summary>
     <Fact>
     Public Sub Z6_UnreadableTagsShowTheFileName()
+        Dim roto As String = IO.Path.Combine(base, "roto")
+        IO.File.Copy(IO.Path.Combine(musica, "a.mp3"), IO.Path.Combine(roto, "bien.mp3"))
+        IO.File.Move(IO.Path.Combine(roto, "roto.mp3"), IO.Path.Combine(roto, ".roto.mp3"))
         Abrir("")
-        Elegir(form.CbDrive, form.TvDir, IO.Path.Combine(base, "roto"))
-        Assert.Equal({acerca & "roto - " & IO.Path.Combine(base, "roto", "roto.mp3"), "Reproducción en curso:", "roto", "----------"},
+        Elegir(form.CbDrive, form.TvDir, roto)
+        Assert.Equal(acerca & "Canción 1 - Intérprete 1 - " & roto, form.Text)
+        form.CbMp3.SelectedItem = ".roto.mp3"
+        Assert.Equal({acerca & ".roto - " & IO.Path.Combine(roto, ".roto.mp3"), "Reproducción en curso:", ".roto", "----------"},
                      {form.Text, form.lbTituloa.Text, form.lbTitulo.Text, form.lbAutor.Text})
         ' Its length can't be read either, which the form reports.
         Assert.True(Esperar(Function() Mensajes.Count = 2))
