@@ -87,10 +87,10 @@ Public Class frmPlayer
 
         Try
 
+            Dim di As New System.IO.DirectoryInfo(e.Node.FullPath)
             If e.Node.IsExpanded = False Then
 
                 e.Node.Nodes.Clear()
-                Dim di As New System.IO.DirectoryInfo(e.Node.FullPath)
                 Dim aryDi As System.IO.DirectoryInfo() = di.GetDirectories
                 Dim subdi As System.IO.DirectoryInfo
                 For Each subdi In aryDi
@@ -98,18 +98,18 @@ Public Class frmPlayer
                     e.Node.Nodes.Add(nodeSubDir.Text)
                 Next
 
-                Dim filArray As System.IO.FileInfo() = di.GetFiles
-                Dim fil As System.IO.FileInfo
-                Me.lvImg.Items.Clear()
-                For Each fil In filArray
-                    ' The match is exact, so only ".MP3" and ".mp3" are listed.
-                    Select Case fil.Extension
-                        Case ".MP3", ".mp3"
-                            lvImg.Items.Add(fil.Name)
-                    End Select
-                Next fil
-
             End If
+
+            Dim filArray As System.IO.FileInfo() = di.GetFiles
+            Dim fil As System.IO.FileInfo
+            Me.lvImg.Items.Clear()
+            For Each fil In filArray
+                ' The match is exact, so only ".MP3" and ".mp3" are listed.
+                Select Case fil.Extension
+                    Case ".MP3", ".mp3"
+                        lvImg.Items.Add(fil.Name)
+                End Select
+            Next fil
 
             ' lvImg is hidden. Its count only decides whether selecting a folder starts playback.
             If lvImg.Items.Count > 0 Then
@@ -237,10 +237,9 @@ Public Class frmPlayer
                 blShuffle = False
                 Randomize()
                 Dim numCanciones As Integer = listaMp3.Count
-                ' Rnd() is in [0, 1) and CInt rounds, so the result runs from 0 to the count. With
-                ' 10 songs and Rnd() = 0.97, 9.7 + 1 = 10.7 rounds to 11, giving index 10, which
-                ' is out of range and triggers a retry below.
-                intCancion = CInt(numCanciones * Rnd() + 1) - 1
+                ' Rnd() is in [0, 1) and Int drops the fraction, so every index from 0 to the
+                ' count - 1 is equally likely.
+                intCancion = Int(numCanciones * Rnd() + 1) - 1
                 ' With an empty list the index is 0, which fails this test and the ElseIf, so
                 ' nothing is played and there is no retry.
                 If intCancion >= 0 And intCancion < listaMp3.Count Then
@@ -265,8 +264,9 @@ Public Class frmPlayer
             Dim sec As Integer
             Dim mins As Integer
 
-            ' The timer counts from the latest state change, which is the start of playback.
-            dtTime = Now
+            ' The timer counts from the start of a track, or of play after a stop, so a pause or
+            ' buffering does not restart it.
+            If e.newState = WMPLib.WMPPlayState.wmppsTransitioning Or Not Timer1.Enabled Then dtTime = Now
             lbTitulo.Text = ""
             lbTituloa.Text = "Título:"
             lbAutor.Text = ""

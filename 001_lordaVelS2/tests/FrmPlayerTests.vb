@@ -110,8 +110,7 @@ Public Class FrmPlayerTests
     End Sub
 
     ''' <summary>
-    ''' Each click plays a new pick. A pick can land one past the list's end; Aleatorio then picks
-    ''' again, so over many clicks every one still plays a song of the list.
+    ''' Each click plays a new pick, so over many clicks every one plays a song of the list.
     ''' </summary>
     <Fact>
     Public Sub L6_AleatorioPlaysAnotherSongOfTheList()

@@ -82,10 +82,10 @@ Public Class FrmPlayer
     '----CARPETAS CON SUBCARPETAS----'
     Private Sub TvDir_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TvDir.AfterSelect
         Try
-            ' Subfolders and files are read only when the node is collapsed.
+            ' Subfolders are read only when the node is collapsed; its files every time.
+            Dim dirInfo As New IO.DirectoryInfo(e.Node.FullPath)
             If Not e.Node.IsExpanded Then
                 e.Node.Nodes.Clear()
-                Dim dirInfo As New IO.DirectoryInfo(e.Node.FullPath)
                 For Each objDirInfo As IO.DirectoryInfo In dirInfo.GetDirectories
                     If ((objDirInfo.Attributes And IO.FileAttributes.Hidden) <> IO.FileAttributes.Hidden) And
                         ((objDirInfo.Attributes And IO.FileAttributes.System) <> IO.FileAttributes.System) And
@@ -94,19 +94,19 @@ Public Class FrmPlayer
                         e.Node.Nodes.Add(nodo.Text)
                     End If
                 Next
-
-                '----ARCHIVOS DE MUSICA----'
-                Dim f As IO.FileInfo
-                Dim arrArchivos As IO.FileInfo() = dirInfo.GetFiles
-                CbMp3.Items.Clear()
-                For Each f In arrArchivos
-                    ' Only the exact extensions ".MP3" and ".mp3" are listed. ".Mp3" is not.
-                    Select Case f.Extension
-                        Case ".MP3", ".mp3"
-                            CbMp3.Items.Add(f.Name)
-                    End Select
-                Next
             End If
+
+            '----ARCHIVOS DE MUSICA----'
+            Dim f As IO.FileInfo
+            Dim arrArchivos As IO.FileInfo() = dirInfo.GetFiles
+            CbMp3.Items.Clear()
+            For Each f In arrArchivos
+                ' Only the exact extensions ".MP3" and ".mp3" are listed. ".Mp3" is not.
+                Select Case f.Extension
+                    Case ".MP3", ".mp3"
+                        CbMp3.Items.Add(f.Name)
+                End Select
+            Next
             ' Any MP3 directly in the folder starts random play over the whole folder tree.
             If CbMp3.Items.Count > 0 Then
                 AbrirCarpeta()
@@ -197,10 +197,9 @@ Public Class FrmPlayer
                 blShuffle = False
                 Randomize()
                 Dim max As Integer = listaMp3.Count
-                ' Rnd returns 0 up to but not including 1, and CInt rounds, so the result can
-                ' reach max. With max 10 and Rnd 0.97, CInt(10.7) - 1 = 10, which the range check
-                ' below catches.
-                intCancion = CInt((max * Rnd()) + 1) - 1
+                ' Rnd returns 0 up to but not including 1, and Int drops the fraction, so every
+                ' index from 0 to max - 1 is equally likely.
+                intCancion = Int((max * Rnd()) + 1) - 1
                 If intCancion >= 0 And intCancion < listaMp3.Count Then
 
                     strArchivo1 = listaMp3(intCancion)
@@ -224,9 +223,9 @@ Public Class FrmPlayer
         ByVal e As AxWMPLib._WMPOCXEvents_PlayStateChangeEvent) Handles OcxPlayer.PlayStateChange
 
         Try
-            ' Reset on every state change, so the elapsed time counts wall-clock seconds from the
-            ' latest state change, not the player position.
-            dtTime = Date.Now
+            ' Reset when a song starts, or play starts after a stop, so the elapsed time counts
+            ' wall-clock seconds from there, not the player position, through a pause or buffering.
+            If e.newState = WMPLib.WMPPlayState.wmppsTransitioning Or Not Timer1.Enabled Then dtTime = Date.Now
             lbTitulo.Text = ""
             lbTituloa.Text = "Título:"
             lbAutor.Text = ""
