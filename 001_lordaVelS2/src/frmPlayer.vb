@@ -94,8 +94,7 @@ Public Class frmPlayer
                 Dim aryDi As System.IO.DirectoryInfo() = di.GetDirectories
                 Dim subdi As System.IO.DirectoryInfo
                 For Each subdi In aryDi
-                    Dim nodeSubDir As New TreeNode(subdi.Name)
-                    e.Node.Nodes.Add(nodeSubDir.Text)
+                    e.Node.Nodes.Add(subdi.Name)
                 Next
 
             End If
@@ -146,7 +145,7 @@ Public Class frmPlayer
 
         Catch ex As Exception
 
-            MsgBox("Error en abrirCarpeta(): " + Chr(13) + Chr(10) & ex.Message)
+            MsgBox("Error en abrirCarpeta(): " + vbCrLf & ex.Message)
 
         End Try
 
@@ -188,7 +187,7 @@ Public Class frmPlayer
 
         Catch ex As Exception
 
-            MsgBox("Error en Recursive(strPath): " + Chr(13) + Chr(10) & ex.Message)
+            MsgBox("Error en Recursive(strPath): " + vbCrLf & ex.Message)
 
         End Try
 
@@ -219,7 +218,7 @@ Public Class frmPlayer
 
         Catch ex As Exception
 
-            MsgBox("Error en Recursive(oDir, nivel): " + Chr(13) + Chr(10) & ex.Message)
+            MsgBox("Error en Recursive(oDir, nivel): " + vbCrLf & ex.Message)
 
         End Try
 
@@ -243,7 +242,7 @@ Public Class frmPlayer
                 ' With an empty list the index is 0, which fails this test and the ElseIf, so
                 ' nothing is played and there is no retry.
                 If intCancion >= 0 And intCancion < listaMp3.Count Then
-                    strArchivo = CType(listaMp3(intCancion), String)
+                    strArchivo = listaMp3(intCancion)
                     ocxPlayer.URL = strArchivo
                 ElseIf listaMp3.Count > 0 Then
                     blShuffle = True
@@ -252,7 +251,7 @@ Public Class frmPlayer
                 blShuffle = True
             End If
         Catch ex As Exception
-            MsgBox("Error en Aleatorio(): " + Chr(13) + Chr(10) & ex.Message)
+            MsgBox("Error en Aleatorio(): " + vbCrLf & ex.Message)
         End Try
 
     End Sub
@@ -328,7 +327,7 @@ Public Class frmPlayer
 
                     Catch ex As Exception
 
-                        MsgBox("Error en WMPLib.WMPPlayState.wmppsPlaying: " + Chr(13) + Chr(10) & ex.Message)
+                        MsgBox("Error en WMPLib.WMPPlayState.wmppsPlaying: " + vbCrLf & ex.Message)
 
                     End Try
 
@@ -363,7 +362,7 @@ Public Class frmPlayer
             End Select
 
         Catch ex As Exception
-            MsgBox("Error en ocxPlayer.PlayStateChange: " + Chr(13) + Chr(10) & ex.Message)
+            MsgBox("Error en ocxPlayer.PlayStateChange: " + vbCrLf & ex.Message)
         End Try
 
     End Sub
@@ -380,7 +379,7 @@ Public Class frmPlayer
 
         ' Rutina para formatear el cronómetro mm:ss
 
-        mins = CInt(sec \ 60)
+        mins = sec \ 60
         ' For example, 135 seconds gives 2 minutes and 15 seconds, shown as "02:15".
         sec = sec - (mins * 60)
         lbTime.Text = Format(mins, "00") & ":" & Format(sec, "00")
