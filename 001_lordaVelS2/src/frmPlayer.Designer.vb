@@ -42,7 +42,7 @@ Partial Class frmPlayer
     Friend WithEvents lbAlbuma As System.Windows.Forms.Label
     Friend WithEvents cbDrive As System.Windows.Forms.ComboBox
     Friend WithEvents tvDir As System.Windows.Forms.TreeView
-    Friend WithEvents lvImg As System.Windows.Forms.ListView
+    Friend WithEvents lvMp3 As System.Windows.Forms.ListView
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Friend WithEvents lbAlbum As System.Windows.Forms.Label
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
@@ -74,7 +74,7 @@ Partial Class frmPlayer
         Me.tvDir = New System.Windows.Forms.TreeView()
         Me.folderDlg = New System.Windows.Forms.FolderBrowserDialog()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
-        Me.lvImg = New System.Windows.Forms.ListView()
+        Me.lvMp3 = New System.Windows.Forms.ListView()
         Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader()
         CType(Me.ocxPlayer, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel2.SuspendLayout()
@@ -396,20 +396,20 @@ Partial Class frmPlayer
         Me.PictureBox1.TabIndex = 0
         Me.PictureBox1.TabStop = False
         '
-        'lvImg
+        'lvMp3
         '
-        Me.lvImg.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1})
-        Me.lvImg.Enabled = False
-        Me.lvImg.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lvImg.Location = New System.Drawing.Point(12, 5)
-        Me.lvImg.MultiSelect = False
-        Me.lvImg.Name = "lvImg"
-        Me.lvImg.Size = New System.Drawing.Size(354, 200)
-        Me.lvImg.TabIndex = 15
-        Me.lvImg.TabStop = False
-        Me.lvImg.UseCompatibleStateImageBehavior = False
-        Me.lvImg.View = System.Windows.Forms.View.SmallIcon
-        Me.lvImg.Visible = False
+        Me.lvMp3.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader1})
+        Me.lvMp3.Enabled = False
+        Me.lvMp3.Font = New System.Drawing.Font("Verdana", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lvMp3.Location = New System.Drawing.Point(12, 5)
+        Me.lvMp3.MultiSelect = False
+        Me.lvMp3.Name = "lvMp3"
+        Me.lvMp3.Size = New System.Drawing.Size(354, 200)
+        Me.lvMp3.TabIndex = 15
+        Me.lvMp3.TabStop = False
+        Me.lvMp3.UseCompatibleStateImageBehavior = False
+        Me.lvMp3.View = System.Windows.Forms.View.SmallIcon
+        Me.lvMp3.Visible = False
         '
         'ColumnHeader1
         '
@@ -436,7 +436,7 @@ Partial Class frmPlayer
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.btSaltar)
         Me.Controls.Add(Me.PictureBox1)
-        Me.Controls.Add(Me.lvImg)
+        Me.Controls.Add(Me.lvMp3)
         Me.Controls.Add(Me.btAbrir)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)

@@ -101,17 +101,17 @@ Public Class frmPlayer
 
             Dim filArray As System.IO.FileInfo() = di.GetFiles
             Dim fil As System.IO.FileInfo
-            Me.lvImg.Items.Clear()
+            Me.lvMp3.Items.Clear()
             For Each fil In filArray
                 ' The match is exact, so only ".MP3" and ".mp3" are listed.
                 Select Case fil.Extension
                     Case ".MP3", ".mp3"
-                        lvImg.Items.Add(fil.Name)
+                        lvMp3.Items.Add(fil.Name)
                 End Select
             Next fil
 
-            ' lvImg is hidden. Its count only decides whether selecting a folder starts playback.
-            If lvImg.Items.Count > 0 Then
+            ' lvMp3 is hidden. Its count only decides whether selecting a folder starts playback.
+            If lvMp3.Items.Count > 0 Then
                 abrirCarpeta()
             End If
 
@@ -413,7 +413,7 @@ Public Class frmPlayer
         Aleatorio()
     End Sub
 
-    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+    Private Sub frmPlayer_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ChangeAndPersistSettings()
     End Sub
 
