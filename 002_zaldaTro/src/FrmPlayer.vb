@@ -90,8 +90,7 @@ Public Class FrmPlayer
                     If ((objDirInfo.Attributes And IO.FileAttributes.Hidden) <> IO.FileAttributes.Hidden) And
                         ((objDirInfo.Attributes And IO.FileAttributes.System) <> IO.FileAttributes.System) And
                         (Not objDirInfo.Name.StartsWith(".")) Then
-                        nodo = New TreeNode(objDirInfo.Name)
-                        e.Node.Nodes.Add(nodo.Text)
+                        e.Node.Nodes.Add(objDirInfo.Name)
                     End If
                 Next
             End If
@@ -237,8 +236,8 @@ Public Class FrmPlayer
                     Try
                         Dim intmins As Integer, intsecs As Integer
                         Try
-                            strAutor = CObj(OcxPlayer.currentMedia).getItemInfobyType("author", "", 0)
-                            strTitulo = CObj(OcxPlayer.currentMedia).getItemInfobyType("title", "", 0)
+                            strAutor = OcxPlayer.currentMedia.getItemInfobyType("author", "", 0)
+                            strTitulo = OcxPlayer.currentMedia.getItemInfobyType("title", "", 0)
                             lbAutora.Text = "Intérprete:"
                             lbAutor.Text = strAutor
                             lbTituloa.Text = "Título:"
