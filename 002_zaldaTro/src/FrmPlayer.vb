@@ -7,7 +7,7 @@ Public Class FrmPlayer
     Dim strTitulo As String
     Dim strAutor As String
     Dim dtTime As Date
-    Dim strArchivo1 As String, strArchivo_sin1 As String, strArchivo_sin2 As String
+    Dim strArchivo As String, strCarpeta As String, strArchivo_sin As String
     Dim listaMp3 As ArrayList
     Dim nodo As TreeNode
     Dim intCancion As Integer, h As Integer, i As Integer, j As Integer, k As Integer
@@ -201,8 +201,8 @@ Public Class FrmPlayer
                 intCancion = Int((max * Rnd()) + 1) - 1
                 If intCancion >= 0 And intCancion < listaMp3.Count Then
 
-                    strArchivo1 = listaMp3(intCancion)
-                    OcxPlayer.URL = strArchivo1
+                    strArchivo = listaMp3(intCancion)
+                    OcxPlayer.URL = strArchivo
 
                 Else
                     ' Out of range: try again with a new random number.
@@ -246,21 +246,21 @@ Public Class FrmPlayer
                             ' "D:\m\song.mp3" becomes "D:\m".
                             h = OcxPlayer.currentMedia.sourceURL.LastIndexOf(IO.Path.DirectorySeparatorChar)
                             k = OcxPlayer.currentMedia.sourceURL.Length
-                            strArchivo_sin1 = OcxPlayer.currentMedia.sourceURL.Remove(h, k - h)
-                            Me.Text = acerca & strTitulo & " - " & strAutor & " - " & strArchivo_sin1
+                            strCarpeta = OcxPlayer.currentMedia.sourceURL.Remove(h, k - h)
+                            Me.Text = acerca & strTitulo & " - " & strAutor & " - " & strCarpeta
                         Catch ex1 As Exception
                             ' Fallback when the tags cannot be read: the file name without its
                             ' last 4 characters, so "D:\m\song.mp3" shows "song".
-                            i = strArchivo1.LastIndexOf(IO.Path.DirectorySeparatorChar)
-                            strArchivo_sin2 = strArchivo1.Substring(i + 1)
-                            j = strArchivo_sin2.Length
-                            strArchivo_sin2 = strArchivo_sin2.Remove(j - 4, 4)
-                            Me.Text = acerca & strArchivo_sin2 & " - " & strArchivo1
+                            i = strArchivo.LastIndexOf(IO.Path.DirectorySeparatorChar)
+                            strArchivo_sin = strArchivo.Substring(i + 1)
+                            j = strArchivo_sin.Length
+                            strArchivo_sin = strArchivo_sin.Remove(j - 4, 4)
+                            Me.Text = acerca & strArchivo_sin & " - " & strArchivo
 
                             lbAutora.Text = "Intérprete:"
                             lbAutor.Text = "----------"
                             lbTituloa.Text = "Reproducción en curso:"
-                            lbTitulo.Text = strArchivo_sin2
+                            lbTitulo.Text = strArchivo_sin
                         End Try
                         ' Duration is in seconds. 215.4 gives 3 minutes and CInt(35.4) = 35
                         ' seconds, so 03:35. CLng rounds first, so 239.6 gives 4 minutes and
@@ -336,7 +336,7 @@ Public Class FrmPlayer
             ' strPath holds the file path only for this call and is set back to the folder, so the
             ' saved setting stays a folder.
             strPath = strPath & IO.Path.DirectorySeparatorChar & CbMp3.SelectedItem
-            strArchivo1 = strPath
+            strArchivo = strPath
             OcxPlayer.URL = strPath
             ' After this song, Transitioning picks a random one from listaMp3.
             blShuffle = True
@@ -357,7 +357,7 @@ Public Class FrmPlayer
     End Sub
 
     '-----GUARDAR RUTA-----'
-    Private Sub Form1_FormClosing(ByVal sender As Object,
+    Private Sub FrmPlayer_FormClosing(ByVal sender As Object,
         ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ChangeAndPersistSettings()
     End Sub
