@@ -1,6 +1,6 @@
 Imports System.Text.RegularExpressions
 
-''' <summary>The jobs of frmPlayer (L1 to L9 in shared/JOBS.md), driven through its controls.</summary>
+''' <summary>What a person does with frmPlayer, driven through its controls.</summary>
 Public Class FrmPlayerTests
     Implements IDisposable
 
@@ -30,7 +30,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub L1_StartOpensCentredWithTheDrivesAndPlaysNothing()
+    Public Sub StartOpensCentredWithTheDrivesAndPlaysNothing()
         lordaVel_S2.My.MySettings.Default.Ruta = ""
         Dim visto As String = ""
         Arrancar(GetType(frmPlayer).Assembly, Sub(f)
@@ -43,7 +43,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub L2_SavedFolderIsListedAndPlayed()
+    Public Sub SavedFolderIsListedAndPlayed()
         Abrir(musica)
         Assert.Equal(" 5", form.lbIndex.Text)
         Assert.Equal("Nº de canciones:", form.lbIndex0.Text)
@@ -51,7 +51,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub L3_DriveListsItsFoldersByFullPath()
+    Public Sub DriveListsItsFoldersByFullPath()
         Abrir("")
         form.cbDrive.SelectedItem = IO.Path.GetPathRoot(base)
         Dim esperadas As String() = New IO.DirectoryInfo(IO.Path.GetPathRoot(base)).GetDirectories().Select(Function(d) d.FullName).ToArray()
@@ -64,7 +64,7 @@ Public Class FrmPlayerTests
     ''' another folder.
     ''' </summary>
     <Fact>
-    Public Sub L4_FolderAddsItsSubfoldersAndPlaysEveryMp3UnderIt()
+    Public Sub FolderAddsItsSubfoldersAndPlaysEveryMp3UnderIt()
         Abrir("")
         Elegir(form.cbDrive, form.tvDir, musica)
         Dim carpeta As TreeNode = form.tvDir.SelectedNode
@@ -76,7 +76,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub L4_FolderWithNoMp3OfItsOwnStartsNothing()
+    Public Sub FolderWithNoMp3OfItsOwnStartsNothing()
         Abrir("")
         Elegir(form.cbDrive, form.tvDir, IO.Path.Combine(base, "vacio"))
         Assert.Equal({"dentro"}, form.tvDir.SelectedNode.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
@@ -87,7 +87,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub L5_NowPlayingShowsTheTagsLengthAndElapsedTime()
+    Public Sub NowPlayingShowsTheTagsLengthAndElapsedTime()
         Abrir(musica)
         Dim cancion As Match = Regex.Match(form.Text, "^\d\.- Canción (\d) - ")
         Assert.True(cancion.Success, form.Text)
@@ -99,7 +99,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub L5_UnreadableTagsShowTheFileName()
+    Public Sub UnreadableTagsShowTheFileName()
         Abrir("")
         Elegir(form.cbDrive, form.tvDir, IO.Path.Combine(base, "roto"))
         Assert.Equal({"0.- roto", "Reproducción en curso:", "roto", "----------", "----------"},
@@ -113,7 +113,7 @@ Public Class FrmPlayerTests
     ''' Each click plays a new pick, so over many clicks every one plays a song of the list.
     ''' </summary>
     <Fact>
-    Public Sub L6_AleatorioPlaysAnotherSongOfTheList()
+    Public Sub AleatorioPlaysAnotherSongOfTheList()
         Abrir(musica)
         For vez As Integer = 1 To 60
             Dim antes As Object = form.ocxPlayer.currentMedia
@@ -125,7 +125,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub L6_AnEmptyListPlaysNothing()
+    Public Sub AnEmptyListPlaysNothing()
         Abrir(IO.Path.Combine(musica, ".oculta"))
         Assert.Equal(" 0", form.lbIndex.Text)
         Assert.Equal("lordaVel", form.Text)
@@ -133,7 +133,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub L7_StopStopsForGoodAndPlayResumes()
+    Public Sub StopStopsForGoodAndPlayResumes()
         Abrir(musica)
         form.btStop.PerformClick()
         Dim parado As Func(Of Boolean) = Function() form.Text = "lordaVel" AndAlso form.lbTotal.Text = "" AndAlso form.lbTime.Text = "" AndAlso
@@ -149,7 +149,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub L8_AnotherSongStartsWhenOneEnds()
+    Public Sub AnotherSongStartsWhenOneEnds()
         Abrir(musica)
         Dim cancion As Object = form.ocxPlayer.currentMedia
         Assert.True(Esperar(Function() form.ocxPlayer.currentMedia IsNot cancion))
@@ -157,7 +157,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub L9_EscStopsClosesAndSavesTheFolder()
+    Public Sub EscStopsClosesAndSavesTheFolder()
         Abrir("")
         Elegir(form.cbDrive, form.tvDir, musica)
         form.CancelButton.PerformClick()

@@ -1,6 +1,6 @@
 Imports System.Text.RegularExpressions
 
-''' <summary>The jobs of FrmPlayer (Z1 to Z10 in shared/JOBS.md), driven through its controls.</summary>
+''' <summary>What a person does with FrmPlayer, driven through its controls.</summary>
 Public Class FrmPlayerTests
     Implements IDisposable
 
@@ -32,7 +32,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub Z1_StartShowsTheAboutCaptionTheDrivesAndThatNoFolderIsSaved()
+    Public Sub StartShowsTheAboutCaptionTheDrivesAndThatNoFolderIsSaved()
         zaldaTro.My.MySettings.Default.Ruta = ""
         Dim visto As String = ""
         Arrancar(GetType(FrmPlayer).Assembly, Sub(f) visto = f.Text & "|" & (CType(f, FrmPlayer).CbDrive.Items.Count > 0))
@@ -41,7 +41,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub Z2_SavedFolderIsToldListedAndPlayed()
+    Public Sub SavedFolderIsToldListedAndPlayed()
         Abrir(musica)
         Assert.Equal({"Última carpeta guardada:" & vbNewLine & musica}, Mensajes)
         Assert.Equal(" 5", form.lbIndex.Text)
@@ -49,7 +49,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub Z3_DriveListsItsVisibleFolders()
+    Public Sub DriveListsItsVisibleFolders()
         Abrir("")
         form.CbDrive.SelectedItem = IO.Path.GetPathRoot(base)
         Dim esperadas = From d In New IO.DirectoryInfo(IO.Path.GetPathRoot(base)).GetDirectories()
@@ -64,7 +64,7 @@ Public Class FrmPlayerTests
     ''' another folder.
     ''' </summary>
     <Fact>
-    Public Sub Z4_FolderAddsItsVisibleSubfoldersListsItsSongsAndPlays()
+    Public Sub FolderAddsItsVisibleSubfoldersListsItsSongsAndPlays()
         Abrir("")
         Elegir(form.CbDrive, form.TvDir, musica)
         Dim carpeta As TreeNode = form.TvDir.SelectedNode
@@ -77,7 +77,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub Z4_FolderWithNoMp3OfItsOwnStartsNothing()
+    Public Sub FolderWithNoMp3OfItsOwnStartsNothing()
         Abrir("")
         Elegir(form.CbDrive, form.TvDir, IO.Path.Combine(base, "vacio"))
         Assert.Equal({"dentro"}, form.TvDir.SelectedNode.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
@@ -88,7 +88,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub Z5_PickedSongPlaysThenRandomPlayGoesOnAndTheFolderIsSaved()
+    Public Sub PickedSongPlaysThenRandomPlayGoesOnAndTheFolderIsSaved()
         Abrir("")
         Elegir(form.CbDrive, form.TvDir, musica)
         form.CbMp3.SelectedItem = "B.MP3"
@@ -100,7 +100,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub Z6_NowPlayingShowsTheTagsLengthAndElapsedTime()
+    Public Sub NowPlayingShowsTheTagsLengthAndElapsedTime()
         Abrir(musica)
         Assert.True(Suena(), form.Text)
         Assert.Equal({"Título:", "Intérprete:"}, {form.lbTituloa.Text, form.lbAutora.Text})
@@ -112,7 +112,7 @@ Public Class FrmPlayerTests
     ''' which, dot-named, only the song list offers.
     ''' </summary>
     <Fact>
-    Public Sub Z6_UnreadableTagsShowTheFileName()
+    Public Sub UnreadableTagsShowTheFileName()
         Dim roto As String = IO.Path.Combine(base, "roto")
         IO.File.Copy(IO.Path.Combine(musica, "a.mp3"), IO.Path.Combine(roto, "bien.mp3"))
         IO.File.Move(IO.Path.Combine(roto, "roto.mp3"), IO.Path.Combine(roto, ".roto.mp3"))
@@ -131,7 +131,7 @@ Public Class FrmPlayerTests
     ''' Each click plays a new pick, so over many clicks every one plays a song of the list.
     ''' </summary>
     <Fact>
-    Public Sub Z7_AleatorioPlaysAnotherSongOfTheList()
+    Public Sub AleatorioPlaysAnotherSongOfTheList()
         Abrir(musica)
         For vez As Integer = 1 To 60
             Dim antes As Object = form.OcxPlayer.currentMedia
@@ -143,7 +143,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub Z7_AnEmptyListPlaysNothing()
+    Public Sub AnEmptyListPlaysNothing()
         Abrir(IO.Path.Combine(musica, ".oculta"))
         Assert.Equal(" 0", form.lbIndex.Text)
         Assert.Equal(acerca, form.Text)
@@ -151,7 +151,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub Z8_StopStopsForGoodAndPlayResumes()
+    Public Sub StopStopsForGoodAndPlayResumes()
         Abrir(musica)
         form.BtStop.PerformClick()
         Dim parado As Func(Of Boolean) = Function() form.Text = acerca AndAlso form.lbTotal.Text = "" AndAlso form.lbTime.Text = "" AndAlso
@@ -167,7 +167,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub Z9_AnotherSongStartsWhenOneEnds()
+    Public Sub AnotherSongStartsWhenOneEnds()
         Abrir(musica)
         Dim cancion As Object = form.OcxPlayer.currentMedia
         Assert.True(Esperar(Function() form.OcxPlayer.currentMedia IsNot cancion))
@@ -175,7 +175,7 @@ Public Class FrmPlayerTests
     End Sub
 
     <Fact>
-    Public Sub Z10_EscStopsClosesAndSavesTheFolder()
+    Public Sub EscStopsClosesAndSavesTheFolder()
         Abrir("")
         Elegir(form.CbDrive, form.TvDir, musica)
         form.CancelButton.PerformClick()
